@@ -13,6 +13,7 @@ Namespace ASP
 ''' </summary>
 Public Class laundry_washingrequestview_aspx
     Inherits Global.Laundry_WashingRequestView
+    Implements System.Web.SessionState.IRequiresSessionState
 
     ''' <summary>
     ''' These three shared fields are filled once per application domain by the first instance, and
