@@ -76,6 +76,15 @@ Public Class WashingRequestViewTests
     End Sub
 
     <Fact>
+    Public Sub HeaderShowsTheCountAndTheTableIsPaged()
+        Dim page As String = GetList(SignIn())
+
+        Assert.Contains("<span id=""lblHeader"">", page)
+        Assert.Contains("document.getElementById('lblHeader').textContent = document.getElementById('hidRequests').value;", page)
+        Assert.Contains("function setPageNation2()", page)
+    End Sub
+
+    <Fact>
     Public Sub WithoutSessionTheUserIsSentToSignIn()
         Dim page As String = GetList(New HttpClient())
 
