@@ -20,6 +20,17 @@ Namespace Cylaza.Sysatro.CAS.Domain
             Return table
         End Function
 
+        ' Accepts or rejects a pending request; returns the number of rows updated.
+        Public Function UpdateWashingRequestStatus(ByVal wrcSlno As Integer, ByVal status As String) As Integer
+            Using connection As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("Laundry").ConnectionString)
+                Dim command As New NpgsqlCommand("UPDATE washing_request SET status = @status WHERE wrc_slno = @wrcSlno AND status = 'Pending'", connection)
+                command.Parameters.AddWithValue("status", status)
+                command.Parameters.AddWithValue("wrcSlno", wrcSlno)
+                connection.Open()
+                Return command.ExecuteNonQuery()
+            End Using
+        End Function
+
     End Class
 
 End Namespace

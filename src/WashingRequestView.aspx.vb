@@ -64,4 +64,11 @@ Partial Class Laundry_WashingRequestView
             _logFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
+
+    ' Called by CallAcceptReject with the clicked row's WRC_SLNO; True when the pending request was updated.
+    <WebMethod()> _
+    Public Shared Function AcceptRejectRequest(ByVal wrcSlno As Integer, ByVal accept As Boolean) As Boolean
+        Dim _domainobj As New Cylaza.Sysatro.CAS.Domain.LaundryBLL
+        Return _domainobj.UpdateWashingRequestStatus(wrcSlno, If(accept, "Accepted", "Rejected")) > 0
+    End Function
 End Class

@@ -85,6 +85,22 @@ Public Class WashingRequestViewTests
     End Sub
 
     <Fact>
+    Public Sub AcceptedOrRejectedRequestsLeaveTheList()
+        Dim first As Integer = AddRequest(HoCode, #12/1/2026#, "admin")
+        Dim second As Integer = AddRequest(HoCode, #12/2/2026#, "admin")
+        Dim client As HttpClient = SignIn()
+        Dim answer = Function(slno As Integer, accept As Boolean) client.PostAsync(Site & "/Laundry/WashingRequestView.aspx/AcceptRejectRequest",
+            New StringContent("{""wrcSlno"":" & slno & ",""accept"":" & accept.ToString().ToLower() & "}", Text.Encoding.UTF8, "application/json")).Result.EnsureSuccessStatusCode().Content.ReadAsStringAsync().Result
+
+        Assert.Equal("{""d"":true}", answer(first, True))
+        Assert.Equal({second}, RowSlnos(GetList(client)))
+        Assert.Equal("{""d"":true}", answer(second, False))
+        Assert.Empty(RowSlnos(GetList(client)))
+        Assert.Equal("{""d"":false}", answer(second, True))
+        Assert.Equal(2L, Sql("SELECT count(*) FROM washing_request WHERE wrc_slno IN (@p0, @p1) AND status = CASE wrc_slno WHEN @p0 THEN 'Accepted' ELSE 'Rejected' END", first, second))
+    End Sub
+
+    <Fact>
     Public Sub WithoutSessionTheUserIsSentToSignIn()
         Dim page As String = GetList(New HttpClient())
 
