@@ -17,7 +17,7 @@ PGPASSWORD=laundry PGOPTIONS=--client-min-messages=warning psql -h localhost -U 
 dotnet build src/App.vbproj -nologo -v q
 
 [ -f $run/nginx.pid ] && nginx -c $run/nginx.conf -s quit 2>/dev/null || true
-pkill -f "fastcgi-mono-server4.exe /applications=/:$PWD/src/" || true
+pkill -f "fastcgi-mono-server4.exe .*/socket=tcp:127.0.0.1:$FASTCGI_PORT" || true
 sleep 1
 nohup fastcgi-mono-server4 /applications=/:$PWD/src/ /socket=tcp:127.0.0.1:$FASTCGI_PORT >$run/fastcgi.log 2>&1 &
 cat >$run/nginx.conf <<EOF
@@ -39,5 +39,5 @@ http {
 }
 EOF
 nginx -c $run/nginx.conf
-for i in $(seq 60); do curl -sf -o /dev/null http://127.0.0.1:$PORT/Login.aspx && break; sleep 1; done
+timeout 60 sh -c "until curl -sf -o /dev/null http://127.0.0.1:$PORT/Login.aspx; do sleep 1; done"
 echo "Sign in at http://127.0.0.1:$PORT/Login.aspx"
