@@ -60,7 +60,7 @@ Public Class WashingRequestViewTests
 
         Assert.Equal({older, newer}, RowSlnos(page))
         Assert.Equal({"1", "2"}, Regex.Matches(page, "align=""center"">\s*(\d+)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToArray())
-        Assert.True(page.IndexOf("John Smith") < page.IndexOf("Admin User"))
+        Assert.Matches("John Smith[\s\S]*Admin User", page)
         Assert.Contains("id=""hidRequests"" type=""hidden"" value=""Washing Requests (2)""", page)
         Assert.True(PagingScriptRegistered(page))
     End Sub
