@@ -193,11 +193,11 @@ Public Class laundry_washingrequestview_aspx
         ' The whole row is the click target, and CallAcceptReject receives the tr element.
         literal.SetStaticString(0, vbCrLf & "                                        <tr onclick=""CallAcceptReject(this);""  style=""height: 30px;"">" & vbCrLf & "                                            <td style=""width: 5%; padding-right: 15px; cursor: pointer;"" align=""center"">" & vbCrLf & "                                                ")
         literal.SetStaticString(1, vbCrLf & "                                                ")
-        AddHandler literal.DataBinding, AddressOf Me.__DataBind__control12
+        AddHandler literal.DataBinding, AddressOf Me.__DataBinding__control12
         Return literal
     End Function
 
-    Public Sub __DataBind__control12(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub __DataBinding__control12(ByVal sender As Object, ByVal e As EventArgs)
         Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim Container As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
         ' ItemIndex is zero-based, so the first row shows 1 and the tenth shows 10.
@@ -240,11 +240,11 @@ Public Class laundry_washingrequestview_aspx
         literal.SetStaticString(5, vbCrLf & "                                            </td>" & vbCrLf & "                                            <td style=""text-align: left; cursor: pointer;"">" & vbCrLf & "                                                ")
         literal.SetStaticString(6, vbCrLf & "                                            </td>" & vbCrLf & "                                            <td style=""text-align: left; cursor: pointer;"">" & vbCrLf & "                                                ")
         literal.SetStaticString(7, vbCrLf & "                                            </td>" & vbCrLf & "                                        </tr>" & vbCrLf & "                                    ")
-        AddHandler literal.DataBinding, AddressOf Me.__DataBind__control14
+        AddHandler literal.DataBinding, AddressOf Me.__DataBinding__control14
         Return literal
     End Function
 
-    Public Sub __DataBind__control14(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub __DataBinding__control14(ByVal sender As Object, ByVal e As EventArgs)
         Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim Container As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
         ' Convert.ToString turns DBNull into an empty string, and dates and numbers are formatted
