@@ -27,7 +27,7 @@ Partial Class Laundry_WashingRequestView
     Public Sub FillEditRepeater()
         Try
             Dim _dtTobind As New DataTable
-            Dim _dtItems As New DataTable
+            Dim _dtItems As DataTable
 
             _dtTobind.Columns.Add("WRC_SLNO")
             _dtTobind.Columns.Add("RequestDate")
@@ -59,9 +59,8 @@ Partial Class Laundry_WashingRequestView
             End If
             Exit Sub
         Catch ex As Exception
-            Dim _logFun As New GenFunction
             ' The error is logged and not rethrown, so the page still renders.
-            _logFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
