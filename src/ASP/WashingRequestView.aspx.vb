@@ -257,7 +257,7 @@ Public Class laundry_washingrequestview_aspx
         literal.SetDataBoundString(5, Convert.ToString(Container.DataItem("IronItems"), CultureInfo.CurrentCulture))
         ' CStr throws on DBNull, so a missing UserName fails the binding, unlike the other
         ' columns. With a value, ProperCase turns "ADMIN USER" into "Admin User".
-        literal.SetDataBoundString(6, Convert.ToString(StrConv(CStr(Container.DataItem("UserName")), VbStrConv.ProperCase), CultureInfo.CurrentCulture))
+        literal.SetDataBoundString(6, StrConv(CStr(Container.DataItem("UserName")), VbStrConv.ProperCase))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
